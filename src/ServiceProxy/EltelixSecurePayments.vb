@@ -130,8 +130,18 @@ Namespace ServiceProxy
         ''' sent back on the next request from this same instance.
         ''' </summary>
         Protected Overrides Function GetWebResponse(ByVal request As System.Net.WebRequest) As System.Net.WebResponse
-            Dim webResponse As System.Net.WebResponse = MyBase.GetWebResponse(request)
+            Return TakeGslbHeader(MyBase.GetWebResponse(request))
+        End Function
 
+        ''' <summary>
+        ''' Begin/End and Async calls get their response through this form, so it reads the
+        ''' site-routing header too.
+        ''' </summary>
+        Protected Overrides Function GetWebResponse(ByVal request As System.Net.WebRequest, ByVal result As System.IAsyncResult) As System.Net.WebResponse
+            Return TakeGslbHeader(MyBase.GetWebResponse(request, result))
+        End Function
+
+        Private Function TakeGslbHeader(ByVal webResponse As System.Net.WebResponse) As System.Net.WebResponse
             ' The header indexer yields Nothing when the header is absent, and Len(Nothing) is 0
             ' in Visual Basic, so an absent header and an empty one are handled alike.
             Dim vServers As String = webResponse.Headers(GSLBHEADERKEY)

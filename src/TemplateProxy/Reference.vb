@@ -92,7 +92,18 @@ Namespace TemplateProxy
         ''' site header is captured here, before results are handed back to the caller.
         ''' </summary>
         Protected Overrides Function GetWebResponse(ByVal request As System.Net.WebRequest) As System.Net.WebResponse
-            Dim aTheResponse As System.Net.WebResponse = MyBase.GetWebResponse(request)
+            Return TakeGslbHeader(MyBase.GetWebResponse(request))
+        End Function
+
+        ''' <summary>
+        ''' Begin/End and event-based calls get their response through this form, so the site header
+        ''' is captured here too.
+        ''' </summary>
+        Protected Overrides Function GetWebResponse(ByVal request As System.Net.WebRequest, ByVal result As System.IAsyncResult) As System.Net.WebResponse
+            Return TakeGslbHeader(MyBase.GetWebResponse(request, result))
+        End Function
+
+        Private Function TakeGslbHeader(ByVal aTheResponse As System.Net.WebResponse) As System.Net.WebResponse
             ' The site header is read from every response, so the most recent reply decides where
             ' the next request is routed. Concurrent calls on one instance overwrite each other's
             ' value, and the last reply to arrive wins.
