@@ -108,8 +108,7 @@ Namespace ServiceProxy
 
             ' Len treats Nothing as 0, so the routing header is left off both before any response
             ' has been seen and after a response that carried none.
-            If _
-                Len(_gslbHeader) > 0 Then
+            If Len(_gslbHeader) > 0 Then
 
                 ' Sent exactly as stored, whether it came from the last response or from the
                 ' GslbHeader setter.
@@ -144,11 +143,11 @@ Namespace ServiceProxy
         Private Function TakeGslbHeader(ByVal webResponse As System.Net.WebResponse) As System.Net.WebResponse
             ' The header indexer yields Nothing when the header is absent, and Len(Nothing) is 0
             ' in Visual Basic, so an absent header and an empty one are handled alike.
-            Dim vServers As String = webResponse.Headers(GSLBHEADERKEY)
-            If Len(vServers) > 0 Then
+            Dim siteInfo As String = webResponse.Headers(GSLBHEADERKEY)
+            If Len(siteInfo) > 0 Then
                 ' The routing value the service returns replaces whatever the caller set. The next
                 ' request from this instance is then steered to the site that answered.
-                _gslbHeader = vServers
+                _gslbHeader = siteInfo
             Else
                 ' A response without the routing header clears the stored value. The next request
                 ' then goes out with no routing header, and a value set through GslbHeader does
@@ -163,8 +162,8 @@ Namespace ServiceProxy
             ' Takes the version of the assembly this class is compiled into, not that of the
             ' calling application, so changing this assembly's version changes what the service
             ' sees.
-            Dim i As System.Version = System.Reflection.Assembly.GetExecutingAssembly().GetName().Version
-            Return i.Major & "." & i.Minor & "." & i.Build & "." & i.Revision
+            Dim assemblyVersion As System.Version = System.Reflection.Assembly.GetExecutingAssembly().GetName().Version
+            Return assemblyVersion.Major & "." & assemblyVersion.Minor & "." & assemblyVersion.Build & "." & assemblyVersion.Revision
         End Function
 
         Public Sub New()

@@ -72,8 +72,8 @@ Namespace TemplateProxy
         ''' through here. Header rules set here apply to all seven operations.
         ''' </summary>
         Protected Overrides Function GetWebRequest(ByVal uri As System.Uri) As System.Net.WebRequest
-            Dim theRequest As System.Net.WebRequest = MyBase.GetWebRequest(uri)
-            Dim httpRequest As System.Net.HttpWebRequest = TryCast(theRequest, System.Net.HttpWebRequest)
+            Dim webRequest As System.Net.WebRequest = MyBase.GetWebRequest(uri)
+            Dim httpRequest As System.Net.HttpWebRequest = TryCast(webRequest, System.Net.HttpWebRequest)
             ' Len treats Nothing as zero, so the site header is left off until a response or the
             ' caller has supplied a non-empty value. On a fresh instance this is the first call.
             If Len(_gslbHeader) > 0 Then
@@ -84,7 +84,7 @@ Namespace TemplateProxy
             ' object were built twice.
             httpRequest.Headers.Remove(PROXYVERSIONHEADERKEY)
             httpRequest.Headers.Add(PROXYVERSIONHEADERKEY, GetVersion())  
-            Return theRequest
+            Return webRequest
         End Function 
         
         ''' <summary>
@@ -103,17 +103,17 @@ Namespace TemplateProxy
             Return TakeGslbHeader(MyBase.GetWebResponse(request, result))
         End Function
 
-        Private Function TakeGslbHeader(ByVal aTheResponse As System.Net.WebResponse) As System.Net.WebResponse
+        Private Function TakeGslbHeader(ByVal webResponse As System.Net.WebResponse) As System.Net.WebResponse
             ' The site header is read from every response, so the most recent reply decides where
             ' the next request is routed. Concurrent calls on one instance overwrite each other's
             ' value, and the last reply to arrive wins.
-            Dim someHeaderValue As String = aTheResponse.Headers(GSLBHEADERKEY)
-            If Len(someHeaderValue) > 0 Then
-                _gslbHeader = someHeaderValue
+            Dim siteInfo As String = webResponse.Headers(GSLBHEADERKEY)
+            If Len(siteInfo) > 0 Then
+                _gslbHeader = siteInfo
             Else  
                 _gslbHeader = String.Empty
             End If  
-            Return aTheResponse
+            Return webResponse
         End Function  
         
         Private Function GetVersion() As String
